@@ -12,7 +12,7 @@ Public Class ERDLG
         ' Tag must already hold the error report; Nothing throws here.
         My.Computer.Clipboard.SetText((Tag.ToString))
 
-        Process.Start("http://feedback.example/gbook/index.asp?username=viewerdev")
+        Process.Start("xdg-open", "http://feedback.example/gbook/index.asp?username=viewerdev")
         Me.Close()
 
     End Sub

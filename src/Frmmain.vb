@@ -96,7 +96,7 @@ Public Class Frmmain
         If s = "" Then Return
         Dim f As String = Pics().FirstOrDefault(Function(p) IO.Path.GetFileName(p).ToLower.Contains(s.ToLower))
         If f Is Nothing Then
-            MsgBox("没有找到文件名含有“" & s & "”的图片。", MsgBoxStyle.Information, "查找图片")
+            MsgBox("没有找到文件名含有「" & s & "」的图片。", MsgBoxStyle.Information, "查找图片")
         Else
             ShowPic(f)
         End If
