@@ -3,7 +3,19 @@ Imports System.Threading
 Imports APV
 
 Public Class ViewerTests
+    Implements IDisposable
+
     Private ReadOnly main As Frmmain = APV.My.MyProject.Forms.Frmmain
+
+    ''' <summary>
+    ''' Each test starts with new default forms. Left to the finalizer, an owned form lays out its
+    ''' owner after the owner's font is gone, and the run fails when it unloads.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        APV.My.MyProject.Forms.bar = Nothing
+        APV.My.MyProject.Forms.Voice = Nothing
+        APV.My.MyProject.Forms.Frmmain = Nothing
+    End Sub
 
     ''' <summary>
     ''' A new folder holding a PNG for each name, n pixels wide and 1 high for the n-th name.
@@ -110,13 +122,14 @@ Public Class ViewerTests
 
     <Fact>
     Public Sub DoubleClickTogglesFullScreen()
-        Dim window As New Frmmain
-        Raise(window.Pic1, "OnDoubleClick", EventArgs.Empty)
-        Assert.Equal(FormBorderStyle.None, window.FormBorderStyle)
-        Assert.Equal(FormWindowState.Maximized, window.WindowState)
-        Raise(window.Pic1, "OnDoubleClick", EventArgs.Empty)
-        Assert.Equal(FormBorderStyle.Sizable, window.FormBorderStyle)
-        Assert.Equal(FormWindowState.Normal, window.WindowState)
+        Using window As New Frmmain
+            Raise(window.Pic1, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal(FormBorderStyle.None, window.FormBorderStyle)
+            Assert.Equal(FormWindowState.Maximized, window.WindowState)
+            Raise(window.Pic1, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal(FormBorderStyle.Sizable, window.FormBorderStyle)
+            Assert.Equal(FormWindowState.Normal, window.WindowState)
+        End Using
     End Sub
 
     <Fact>
@@ -169,17 +182,16 @@ Public Class ViewerTests
 
     <Fact>
     Public Sub WithNoPictureOpenTheButtonsDoNothing()
-        Dim empty As New Frmmain
         Dim seen = Answering("a", Sub()
-                                      empty.Bn_Click(Nothing, EventArgs.Empty)
-                                      empty.Btnleft_Click(Nothing, EventArgs.Empty)
-                                      empty.Btndel_Click(Nothing, EventArgs.Empty)
-                                      empty.btnx_Click(Nothing, EventArgs.Empty)
-                                      empty.btns_Click(Nothing, EventArgs.Empty)
-                                      empty.详细信息IToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+                                      Click("NEX")
+                                      Click("PREV")
+                                      Click("DEL")
+                                      Click("ROTA")
+                                      Click("SEAR")
+                                      Click("INFO")
                                   End Sub)
         Assert.Empty(seen)
-        Assert.Null(empty.Pic1.Image)
+        Assert.Null(main.Pic1.Image)
     End Sub
 
     ''' <summary>
