@@ -155,16 +155,16 @@ Public Class Voice
     Private Sub OnAudioStreamEnd(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal someBool As Boolean) Handles speechRecoContext.EndStream
 
         '不再进行识别  [Turn off any more recognitions.]
-        grammar.DictationSetState(SpeechRuleState.SGDSInactive)
+        grammar.CmdSetRuleState("MenuCommands", SpeechRuleState.SGDSInactive)
 
         '活动文件数据已用完  [Active File Data has been exhausted.]
-        grammar.DictationUnload()
+        fileStream.Close()
 
     End Sub
 
 
     Private Sub Voice_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, BtnVoice.MouseDown
-        Me.Opacity = 90
+        Me.Opacity = 0.9
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Me.Md1 = True
         End If

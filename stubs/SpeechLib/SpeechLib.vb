@@ -35,6 +35,12 @@ Public Class SpFileStream
     End Sub
 
     ''' <summary>
+    ''' Open has read the whole file and holds no handle, so there is nothing to release.
+    ''' </summary>
+    Public Sub Close()
+    End Sub
+
+    ''' <summary>
     ''' The samples after the header of a WAV file: the bytes behind its "data" chunk id and size.
     ''' </summary>
     Friend Shared Function PcmOf(ByVal wav As Byte()) As Byte()
@@ -91,15 +97,6 @@ Public Class ISpeechRecoGrammar
         Dim rule = Rules.Committed.Find(Function(r) r.Name = Name)
         If rule Is Nothing OrElse State <> SpeechRuleState.SGDSActive Then Return
         Context.Heard(rule.InitialState.Words.Find(Function(w) Speak(w).SequenceEqual(Context.Stream.Samples)))
-    End Sub
-
-    ''' <summary>
-    ''' No dictation is loaded by this stand-in, so there is nothing to switch off or unload.
-    ''' </summary>
-    Public Sub DictationSetState(ByVal State As SpeechRuleState)
-    End Sub
-
-    Public Sub DictationUnload()
     End Sub
 
     Private Shared Function Speak(ByVal word As String) As Byte()
