@@ -105,7 +105,6 @@ Public Class Voice
     ''' </summary>
     Public Sub OnHypothesis(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Result As ISpeechRecoResult) Handles speechRecoContext.Hypothesis
 
-        Dim RecoResult As ISpeechRecoResult
         Dim PhraseInfo As ISpeechPhraseInfo
         Dim newElement As ISpeechPhraseElement
 
@@ -114,9 +113,7 @@ Public Class Voice
         'an object reference to lock on, but your code does not need one.
         SyncLock Me
 
-            RecoResult = Result
-
-            PhraseInfo = RecoResult.PhraseInfo
+            PhraseInfo = Result.PhraseInfo
 
             '逐步完善猜测文本 [Build up hypothesis Text]
 
@@ -132,27 +129,22 @@ Public Class Voice
 
     Private Sub OnRecognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal RecognitionType As SpeechRecognitionType, ByVal Result As ISpeechRecoResult) Handles speechRecoContext.Recognition
 
-        Dim RecoResult As ISpeechRecoResult
-        Dim newPhrase As ISpeechPhraseAlternates
-        Dim newElement As ISpeechPhraseAlternate
+        Dim alternates As ISpeechPhraseAlternates
+        Dim alternate As ISpeechPhraseAlternate
         Dim RecoText As String
-
-        RecoResult = Result
-
-        RecoText = RecoResult.PhraseInfo.GetText()
 
         'Build and Display All Alternates
 
-        newPhrase = RecoResult.Alternates(20)
+        alternates = Result.Alternates(20)
 
-        For Each newElement In newPhrase
-            RecoText = newElement.RecoResult.PhraseInfo.GetText()
+        For Each alternate In alternates
+            RecoText = alternate.RecoResult.PhraseInfo.GetText()
             Debug.WriteLine(RecoText)
             Frmmain.TextBox3.AppendText(RecoText + ControlChars.NewLine)
         Next
 
     End Sub
-    Private Sub OnAudioStreamEnd(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal someBool As Boolean) Handles speechRecoContext.EndStream
+    Private Sub OnAudioStreamEnd(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal StreamReleased As Boolean) Handles speechRecoContext.EndStream
 
         '不再进行识别  [Turn off any more recognitions.]
         grammar.CmdSetRuleState("MenuCommands", SpeechRuleState.SGDSInactive)
