@@ -26,7 +26,7 @@ Public Class Form1
     ''' <summary>
     ''' 360000 ms is six minutes; the checker then ends whatever the page returned.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Tmr1.Tick
+    Private Sub Tmr1_Tick(sender As System.Object, e As System.EventArgs) Handles Tmr1.Tick
         End
 
     End Sub

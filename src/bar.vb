@@ -1,11 +1,11 @@
 Public Class bar
 
-    Private Sub MORE_MouseEnter(sender As Object, e As EventArgs) Handles MORE.MouseEnter, FOLD.MouseEnter, INFO.MouseEnter, DEL.MouseEnter, ROTA.MouseEnter, SEAR.MouseEnter, PREV.MouseEnter, NEX.MouseEnter, FULL.MouseEnter
+    Private Sub Button_MouseEnter(sender As Object, e As EventArgs) Handles MORE.MouseEnter, FOLD.MouseEnter, INFO.MouseEnter, DEL.MouseEnter, ROTA.MouseEnter, SEAR.MouseEnter, PREV.MouseEnter, NEX.MouseEnter, FULL.MouseEnter
         ' Late-bound: sender is Object, so BackColor is resolved at run time and needs Option
         ' Strict Off. Alpha 15 of 255 lays a faint white wash over the panel.
         sender.backcolor = Color.FromArgb(&HF, 255, 255, 255)
     End Sub
-    Private Sub SEAR_MouseLeave(sender As Object, e As EventArgs) Handles MORE.MouseLeave, FOLD.MouseLeave, INFO.MouseLeave, DEL.MouseLeave, ROTA.MouseLeave, SEAR.MouseLeave, PREV.MouseLeave, NEX.MouseLeave, FULL.MouseLeave
+    Private Sub Button_MouseLeave(sender As Object, e As EventArgs) Handles MORE.MouseLeave, FOLD.MouseLeave, INFO.MouseLeave, DEL.MouseLeave, ROTA.MouseLeave, SEAR.MouseLeave, PREV.MouseLeave, NEX.MouseLeave, FULL.MouseLeave
         sender.backcolor = Color.Transparent
     End Sub
 
@@ -18,7 +18,7 @@ Public Class bar
         Frmmain.详细信息IToolStripMenuItem_Click(sender, e)
     End Sub
 
-    Private Sub INFO_MouseUp(sender As Object, e As MouseEventArgs) Handles INFO.MouseUp, FOLD.MouseUp, DEL.MouseUp, MORE.MouseUp, ROTA.MouseUp, SEAR.MouseUp, PREV.MouseUp, NEX.MouseUp, FULL.MouseUp
+    Private Sub Button_MouseUp(sender As Object, e As MouseEventArgs) Handles INFO.MouseUp, FOLD.MouseUp, DEL.MouseUp, MORE.MouseUp, ROTA.MouseUp, SEAR.MouseUp, PREV.MouseUp, NEX.MouseUp, FULL.MouseUp
         ' Each button hands focus back to the main form on mouse release, so its keyboard handling
         ' keeps working after a click.
         Frmmain.Focus()
