@@ -10,7 +10,7 @@ Public Class ERDLG
 
 
         ' Tag must already hold the error report; Nothing throws here.
-        My.Computer.Clipboard.SetText((Tag.ToString))
+        My.Computer.Clipboard.SetText(Tag.ToString)
 
         Process.Start("xdg-open", "http://feedback.example/gbook/index.asp?username=viewerdev")
         Me.Close()
